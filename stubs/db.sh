@@ -1,10 +1,11 @@
 #!/usr/bin/env bash
 # Starts SQL Server's stand-in: Debian's MariaDB (installed by the README's command, not here), with its
-# own data folder, on 127.0.0.1:3307 only. On the first start it creates the database "congress", its
-# user and loads 001_BOCongress/src/schema.sql. Does nothing when the server is already up.
+# own data folder (.db in the checkout), on 127.0.0.1:3307 only. On the first start it creates the
+# database "congress", its user and loads 001_BOCongress/src/schema.sql. Does nothing when the server
+# is already up.
 set -e
 here=$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)
-data=${CONGRESS_DB_DIR:-/tmp/congress-db}
+data=$here/.db
 sock=$data/mysqld.sock
 if mariadb-admin --socket="$sock" -uroot ping >/dev/null 2>&1; then exit 0; fi
 new=0
