@@ -8,4 +8,9 @@ if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null || ! command -v 
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-devel xvfb mariadb-server >/dev/null
 fi
 bash stubs/db.sh
-dotnet test congress.slnx
+if [ -z "$DISPLAY" ]; then
+  Xvfb :99 -screen 0 1280x900x24 >/dev/null 2>&1 &
+  export DISPLAY=:99
+  sleep 1
+fi
+MONO_IOMAP=all dotnet test congress.slnx

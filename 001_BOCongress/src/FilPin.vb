@@ -30,6 +30,8 @@ Public Class FilPin
 
     Public Property Fields As New Record
     Private Find As String = "%"
+    ' The first letters of the new codes of each list, by the list's value.
+    Private Shared ReadOnly Prefixes() As String = {"xr", "sk", "id", "ek", "sa", "se", "ep", "to", "tt", "ks"}
 
     Sub New()
     End Sub
@@ -47,6 +49,22 @@ Public Class FilPin
 
     Public Function ReadZoom(type As TypeOfPin) As DataTable
         Return Table("SELECT id, Name FROM FilPin WHERE Type = @p0 AND (Name LIKE @p1 OR id LIKE @p1) ORDER BY Name, id", CInt(type), Contains(Find))
+    End Function
+
+    ''' <summary>
+    ''' A new entry of the list; with no code it gets the list's first letters and the next number.
+    ''' </summary>
+    Public Function Insert(type As TypeOfPin) As String
+        If Fields.id = "" Then Fields.id = NextId(Prefixes(type), Table("SELECT id FROM FilPin WHERE id LIKE @p0", Prefixes(type) & "%"))
+        Return Exec("INSERT INTO FilPin (id, Name, Type) VALUES (@p0, @p1, @p2)", Fields.id, Fields.Name, CInt(type))
+    End Function
+
+    Public Function Update() As String
+        Return Save("FilPin", Fields, False, "id")
+    End Function
+
+    Public Function Delete(id As String) As String
+        Return Exec("DELETE FROM FilPin WHERE id = @p0", id)
     End Function
 
     Public Function ReadTitle(type As TypeOfPin) As String

@@ -48,6 +48,46 @@ Public Class KinFl
     End Function
 
     ''' <summary>
+    ''' The account card of a party: its movements by date, each with its debit, credit and the running
+    ''' balance.
+    ''' </summary>
+    Public Function ReadKartela(idSyn As String) As DataTable
+        Dim dt As DataTable = Table("SELECT q.RegistryDate, q.KoKiKin, k.Name AS DescKoKi, f.Name AS SeiraDescription, q.id, q.AitiKin, q.Summary,
+                                     CASE WHEN k.Xreosi = 1 THEN q.Summary ELSE 0 END AS Xreosi,
+                                     CASE WHEN k.Xreosi = 1 THEN 0 ELSE q.Summary END AS Pistosi, 0.00 AS Ypoloipo, q.Seira
+                                     FROM KinFlQry q JOIN KoKiKin k ON k.id = q.KoKiKin LEFT JOIN FilPin f ON f.id = q.Seira
+                                     WHERE q.IdSyn = @p0 ORDER BY q.RegistryDate, q.KoKiKin, q.Seira, q.id", idSyn)
+        Running(dt, "Ypoloipo")
+        Return dt
+    End Function
+
+    ''' <summary>
+    ''' The movements of the parties summed by month: debit, credit and each party's running balance.
+    ''' </summary>
+    Public Function ReadMonths(ids As List(Of String)) As DataTable
+        Dim dt As DataTable = Table("SELECT q.IdSyn, s.Name, YEAR(q.RegistryDate) AS Etos, MONTH(q.RegistryDate) AS Minas,
+                                     SUM(CASE WHEN k.Xreosi = 1 THEN q.Summary ELSE 0 END) AS Xreosi,
+                                     SUM(CASE WHEN k.Xreosi = 1 THEN 0 ELSE q.Summary END) AS Pistosi, 0.00 AS Ypoloipo
+                                     FROM KinFlQry q JOIN KoKiKin k ON k.id = q.KoKiKin LEFT JOIN SynFl s ON s.id = q.IdSyn
+                                     WHERE FIND_IN_SET(q.IdSyn, @p0) > 0 GROUP BY q.IdSyn, s.Name, YEAR(q.RegistryDate), MONTH(q.RegistryDate)
+                                     ORDER BY q.IdSyn, Etos, Minas", String.Join(",", ids))
+        Running(dt, "Ypoloipo", "IdSyn")
+        Return dt
+    End Function
+
+    ''' <summary>
+    ''' Fills column with the running sum of Xreosi less Pistosi, from zero again where group changes.
+    ''' </summary>
+    Private Shared Sub Running(dt As DataTable, column As String, Optional group As String = Nothing)
+        Dim balance As Decimal = 0
+        For i As Integer = 0 To dt.Rows.Count - 1
+            If group IsNot Nothing AndAlso i > 0 AndAlso dt.Rows(i)(group) <> dt.Rows(i - 1)(group) Then balance = 0
+            balance += dt.Rows(i)("Xreosi") - dt.Rows(i)("Pistosi")
+            dt.Rows(i)(column) = balance
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Reads the movement whose key is set in Fields.KoKiKin.id, Fields.Seira.id and Fields.id.
     ''' </summary>
     Public Function Read() As String

@@ -196,7 +196,7 @@ namespace congress.MForms
         {
             ParFl pr = new ParFl("%");
             pr.Read(megaFind_idParFl.megaTextBox.Text);
-            megaFind_idParFl.megaDisplay.Text = pr.Fields.SynFl.Name;
+            megaFind_idParFl.megaDisplay.Text = pr.Fields.idSynFl.Name;
         }
 
         private void button_Set_Click(object sender, EventArgs e)

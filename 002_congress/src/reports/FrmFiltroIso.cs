@@ -1,7 +1,7 @@
 using System.Collections.Generic;
 using System.Windows.Forms;
 using BOCongress;
-using BOCongress.reports;
+using static BOCongress.reports;
 
 
 namespace congress.reports

@@ -2,7 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Windows.Forms;
 using System.Data;
-using BOCongress.reports;
+using static BOCongress.reports;
 using templates.Forms;
 
 namespace congress.reports
