@@ -16,6 +16,7 @@ namespace templates.Forms
         protected TabControl tabControl1 = new TabControl { Dock = DockStyle.Fill };
         protected TabPage Page1 = new TabPage { Name = "Page1", Padding = new Padding(3) };
         protected ToolStrip menu = new ToolStrip();
+        private List<Control> bound;
 
         public frmMaster()
         {
@@ -48,6 +49,8 @@ namespace templates.Forms
         protected override void OnLoad(EventArgs e)
         {
             LoadDefaults();
+            // Kept before LoadData, so the fields of a tab page that the screen then removes still save.
+            bound = BoundControls();
             LoadData();
             CustomizeMenu();
             base.OnLoad(e);
@@ -166,6 +169,7 @@ namespace templates.Forms
         /// <summary>The mega controls with a datafield, in control order, Page1 before the other tab pages.</summary>
         private List<Control> BoundControls()
         {
+            if (bound != null) return bound;
             List<Control> list = new List<Control>();
             Walk(this, list);
             return list;
