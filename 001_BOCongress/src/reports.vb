@@ -95,8 +95,6 @@ Partial Public Class reports
             ' spaces, dots, commas and brackets.
             If Order.Trim.Length > 0 Then Order = " Order By " & SqlOrderBy(Order)
             SqlString = "SELECT IdSyn, [Name] As DescSyn, KoKiKin, Sum(Summary) As Summary FROM KinFlQry LEFT JOIN SynFl ON IdSyn = SynFl.id "
-            ' The sort applies only to this query, so customers that already had earlier movements
-            ' stay first, in the order of the opening-balance query.
             SqlString &= "Where RegistryDate >= " & Evenx & Date_Fst.ToString("yyyy-MM-dd") & Evenx & " And RegistryDate <= " & Evenx & Date_Lst.ToString("yyyy-MM-dd") & Evenx & tit & " Group By  IdSyn, SynFl.[Name], KoKiKin " & Order
             dtKiniseis = sdl.ReadDataTable(SqlString, "", "")
             i = 0
@@ -135,7 +133,9 @@ Partial Public Class reports
                 End If
             Next i
 
-            Return mydt
+            ' Customers of both queries are put in the chosen order: by name, or else by code.
+            mydt.DefaultView.Sort = If(Order.Contains("Name"), "DescSyn", "idSyn")
+            Return mydt.DefaultView.ToTable()
         End Function
     End Class
 

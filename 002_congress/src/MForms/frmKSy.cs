@@ -235,7 +235,7 @@ namespace congress.MForms
                 // existing entry it stays as it was.
                 if (MyCombo.Enabled)
                 {
-                    MyCombo.DataSource = new FilPin("%").ReadZoom(MyType);
+                    LoadDefaultsType(new KoKiKin().ReadTypeOfKin(megaCombo_KoKiKin.megaComboBox.SelectedValue.ToString()));
                     AlphaFramework alphalib = new AlphaFramework();
                     alphalib.setSI_Combos(MyCombo, myId);
                 }

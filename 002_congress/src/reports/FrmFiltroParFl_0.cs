@@ -124,10 +124,9 @@ namespace congress.reports
                         megaCombo_Order.megaComboBox.SelectedValue.ToString(),
                         le, lc); 
 
-            // The report title comes from the FilPin record "xr001". The same object f is then
-            // reused to look up each specialty name, so f.Fields.Name must be read after the loop,
-            // not before.
-            BOCongress.FilPin f = new BOCongress.FilPin("%"); f.Read("xr001");
+            // The company name for the report header comes from the FilPin record "xr001". It is
+            // kept apart, because the same object f is then reused to look up each specialty name.
+            BOCongress.FilPin f = new BOCongress.FilPin("%"); f.Read("xr001"); string company = f.Fields.Name;
 
             // AS selects both the data source and the report layout. The contacts choice changes
             // it from "ParFl" to "SynFl".
@@ -172,7 +171,7 @@ namespace congress.reports
             if (text.Length > 200)
                 text = text.Substring(0, 200) + "...\n" + texta;
 
-            base.Execute(reports.getData(AS), reports.ReportPath(AS), f.Fields.Name, text);
+            base.Execute(reports.getData(AS), reports.ReportPath(AS), company, text);
         }
         public override void CustomizeMenu()
         {
