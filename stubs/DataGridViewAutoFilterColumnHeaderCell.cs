@@ -183,13 +183,25 @@ namespace DataGridViewAutoFilter
             ControlPaint.DrawComboButton(graphics, b, filter == null ? ButtonState.Normal : ButtonState.Checked);
         }
 
-        protected override void OnMouseDown(DataGridViewCellMouseEventArgs e)
+        private DataGridView hooked;
+
+        /// <summary>
+        /// Mono's grid does not pass header clicks to the header cell, so the cell listens to the
+        /// grid's ColumnHeaderMouseClick (raised on both runtimes) instead of overriding OnMouseDown.
+        /// </summary>
+        protected override void OnDataGridViewChanged()
         {
-            if (DataGridView == null || e.Button != MouseButtons.Left)
-            {
-                base.OnMouseDown(e);
+            if (hooked != null) hooked.ColumnHeaderMouseClick -= HeaderClick;
+            hooked = DataGridView;
+            if (hooked != null) hooked.ColumnHeaderMouseClick += HeaderClick;
+            base.OnDataGridViewChanged();
+        }
+
+        private void HeaderClick(object sender, DataGridViewCellMouseEventArgs e)
+        {
+            if (DataGridView == null || e.Button != MouseButtons.Left || OwningColumn == null
+                || e.ColumnIndex != OwningColumn.Index || OwningColumn.HeaderCell != this)
                 return;
-            }
             Rectangle cell = DataGridView.GetCellDisplayRectangle(e.ColumnIndex, -1, false);
             if (Button(cell.Size).Contains(e.X, e.Y))
                 ShowDropDownList();
@@ -207,7 +219,8 @@ namespace DataGridViewAutoFilter
             bool asc = SortGlyphDirection != SortOrder.Ascending;
             foreach (DataGridViewColumn c in DataGridView.Columns)
                 c.HeaderCell.SortGlyphDirection = SortOrder.None;
-            bs.Sort = "[" + col + "]" + (asc ? " ASC" : " DESC");
+            // No brackets round the name: Mono's BindingSource takes the sort string as property names.
+            bs.Sort = col + (asc ? " ASC" : " DESC");
             SortGlyphDirection = asc ? SortOrder.Ascending : SortOrder.Descending;
         }
     }

@@ -27,6 +27,19 @@ namespace templates.Forms
             menu.Items.Add(save);
         }
 
+        /// <summary>
+        /// The company the reports name, the setting xr001; it hides Control.CompanyName, which under
+        /// Mono is a fixed text of the runtime's.
+        /// </summary>
+        public new string CompanyName
+        {
+            get
+            {
+                System.Data.DataTable t = new datalayer().ReadTable("SELECT Name FROM FilPin WHERE id = @p0", "xr001");
+                return t.Rows.Count == 0 ? "" : t.Rows[0][0].ToString();
+            }
+        }
+
         /// <summary>Fills the lists the controls need; runs first on load.</summary>
         public virtual void LoadDefaults() { }
 

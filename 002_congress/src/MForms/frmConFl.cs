@@ -311,8 +311,8 @@ namespace congress.MForms
                 System.Data.DataTable dtXP = t.ReadZoom(id);
                 for (int i = 0; i < dtXP.Rows.Count; i++)
                 {
-                    // A price row is deleted only when its role id still reads back as a non-empty
-                    // FilPin record; rows whose role no longer reads are left in place.
+                    // Read returns "" when the role is found, so a price row is deleted only when
+                    // its role no longer exists; the prices of existing roles are left in place.
                     if (fpin.Read(dtXP.Rows[i]["Idiothta"].ToString()) != "")
                     {
                         t.Fields.Congress.id = id;
@@ -329,8 +329,8 @@ namespace congress.MForms
                     t.Fields.Congress.id = id;
                     t.Fields.Idiothta.id = dt.Rows[i]["Id"].ToString();
 
-                    // A zero price is inserted only when this Read returns a non-empty string, so
-                    // the insert depends on what Times.Read reports for an existing pair.
+                    // A zero price is inserted only when this Read returns a non-empty string, that
+                    // is when the pair has no price yet, so an existing price is kept.
                     if (t.Read(id, dt.Rows[i]["Id"].ToString()).Length > 0)
                     {
                         t.Fields.Price = 0.00;
