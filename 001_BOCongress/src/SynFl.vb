@@ -86,7 +86,8 @@ Public Class SynFl
     End Function
 
     ''' <summary>
-    ''' The records of the type's Kind (every kind for group_GenikoType) that match the search text.
+    ''' The records of the type's Kind (every kind for group_GenikoType) that match the search text;
+    ''' Pelatis, the payer of a participation, also lists the organisations that pay (CustomerOnly's Kind).
     ''' The last three arguments are the callers' and change nothing here.
     ''' </summary>
     Public Function ReadZoom(zoom As TypeOfReadZoom, type As TypeOfSynFl, Optional pattern As String = "%",
@@ -94,8 +95,8 @@ Public Class SynFl
         Dim kind As String = If(type = TypeOfSynFl.group_GenikoType, "%", ReadProhema(type))
         Return Table("SELECT ROW_NUMBER() OVER (ORDER BY s.Name, s.id) AS AA, s.id, s.Name, s.Address, s.PhoneNo, s.eMail,
                       f.Name AS ErgodotisName FROM SynFl s LEFT JOIN FilPin f ON f.id = s.Ergodotis
-                      WHERE s.Kind LIKE @p0 AND (s.Name LIKE @p1 OR s.id LIKE @p1 OR s.eMail LIKE @p1 OR s.PhoneNo LIKE @p1)
-                      ORDER BY s.Name, s.id", kind, Contains(Find))
+                      WHERE (s.Kind LIKE @p0 OR s.Kind = @p2) AND (s.Name LIKE @p1 OR s.id LIKE @p1 OR s.eMail LIKE @p1 OR s.PhoneNo LIKE @p1)
+                      ORDER BY s.Name, s.id", kind, Contains(Find), If(type = TypeOfSynFl.Pelatis, ReadProhema(TypeOfSynFl.CustomerOnly), kind))
     End Function
 
     Public Function Read(id As String) As String

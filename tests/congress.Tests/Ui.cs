@@ -77,6 +77,13 @@ namespace congress.Tests
             Application.DoEvents();
         }
 
+        /// <summary>Double-clicks the control.</summary>
+        public static void DoubleClick(Control c)
+        {
+            typeof(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(c, new object[] { EventArgs.Empty });
+            Application.DoEvents();
+        }
+
         static IEnumerable<ToolStripItem> Items(Control c)
         {
             IEnumerable<ToolStripItem> mine = c is ToolStrip s ? All(s.Items) : Enumerable.Empty<ToolStripItem>();
