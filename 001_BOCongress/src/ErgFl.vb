@@ -50,7 +50,11 @@ Public Class ErgFl
         Return Save("ErgFl", Fields, False, "id")
     End Function
 
+    ''' <summary>
+    ''' The paper and its authors, so that a later paper given the same code starts with none.
+    ''' </summary>
     Public Function Delete(id As String) As String
+        Exec("DELETE FROM Writers WHERE ErgFl = @p0", id)
         Return Exec("DELETE FROM ErgFl WHERE id = @p0", id)
     End Function
 End Class

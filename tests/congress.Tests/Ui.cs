@@ -77,6 +77,14 @@ namespace congress.Tests
             Application.DoEvents();
         }
 
+        /// <summary>Double-clicks a cell of the grid, as the runtime reports a user's double-click.</summary>
+        public static void DoubleClick(DataGridView grid, int row, int column)
+        {
+            typeof(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic | BindingFlags.Instance)
+                .Invoke(grid, new object[] { new DataGridViewCellEventArgs(column, row) });
+            Application.DoEvents();
+        }
+
         static IEnumerable<ToolStripItem> Items(Control c)
         {
             IEnumerable<ToolStripItem> mine = c is ToolStrip s ? All(s.Items) : Enumerable.Empty<ToolStripItem>();

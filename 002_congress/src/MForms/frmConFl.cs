@@ -240,9 +240,8 @@ namespace congress.MForms
             try
             {
                 // The current value is read before the dialog opens, so it can be reselected after
-                // the list is rebound. With nothing selected this throws, and the empty catch
-                // drops the refresh.
-                String MyLastElement = MyCombo.SelectedValue.ToString();
+                // the list is rebound. With nothing selected it is empty.
+                String MyLastElement = Convert.ToString(MyCombo.SelectedValue);
 
                 congress.CallForms.CallPinFrm f = new congress.CallForms.CallPinFrm(MyType);
                 f.ShowDialog();

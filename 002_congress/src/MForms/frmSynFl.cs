@@ -119,14 +119,14 @@ namespace congress.MForms
 
         /// <summary>
         /// Keeps the current selection, lets the user edit the lookup list modally, reloads the
-        /// list and reselects the kept value. Any exception, including no selection, is swallowed,
-        /// and the combo is left as it was at that point.
+        /// list and reselects the kept value. Any exception is swallowed, and the combo is left as
+        /// it was at that point.
         /// </summary>
         private void CallfrmPinFl(FilPin.TypeOfPin MyType, ComboBox MyCombo)
         {
             try
             {
-                string val = MyCombo.SelectedValue.ToString();
+                string val = Convert.ToString(MyCombo.SelectedValue);
                 new CallPinFrm(MyType).ShowDialog();
                 MyCombo.DataSource = new FilPin("%").ReadZoom(MyType);
                 new AlphaFramework().setSI_Combos(MyCombo, val);
