@@ -127,6 +127,10 @@ Public Class SynFl
         Return Save("SynFl", Named(), False, "id")
     End Function
 
+    Public Function Delete(id As String) As String
+        Return Exec("DELETE FROM SynFl WHERE id = @p0", id)
+    End Function
+
     ''' <summary>
     ''' A person (Kind "0") is named by last and first name, as the form shows them in place of Name.
     ''' </summary>

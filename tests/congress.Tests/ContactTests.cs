@@ -89,15 +89,6 @@ namespace congress.Tests
             Assert.Equal(last + " Άννα", map.Text);
             map.Close();
 
-            string folder = Path.Combine("docs", id);
-            Directory.CreateDirectory(folder);
-            File.WriteAllText(Path.Combine(folder, "cv.txt"), "");
-            List<object> docs = null;
-            Ui.OnDialog = f => { docs = Ui.Get<ListBox>(f, "listBox_Docs").Items.Cast<object>().ToList(); f.Close(); };
-            Ui.Click(edit, "Έγγραφα");
-            Assert.Equal(new object[] { "cv.txt" }, docs);
-            Directory.Delete(folder, true);
-
             Ui.Click(edit, "Κινήσεις");
             Ui.Click(edit, "Νέα είσπραξη");
             frmKSy receipt = Application.OpenForms.OfType<frmKSy>().Single();
@@ -129,6 +120,61 @@ namespace congress.Tests
             Ui.OnDialog = f => { rows = f.Controls.OfType<DataGridView>().Single(); f.Close(); };
             Ui.Click(list, "Αναφορά επιλεγμένων εγγραφών");
             Assert.Equal(id, ((System.Data.DataTable)rows.DataSource).Rows.Cast<System.Data.DataRow>().Single()["id"].ToString());
+            list.Close();
+        }
+
+        [Fact]
+        public void WebSiteAndDocumentGoToTheDesktopOpener()
+        {
+            string bin = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N")), opened = Path.Combine(bin, "opened");
+            Directory.CreateDirectory(bin);
+            File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh\nprintf '%s\\n' \"$1\" >> \"$(dirname \"$0\")/opened\"\n");
+            System.Diagnostics.Process.Start("chmod", "+x " + Path.Combine(bin, "xdg-open")).WaitForExit();
+            string path = Environment.GetEnvironmentVariable("PATH");
+            Environment.SetEnvironmentVariable("PATH", bin + ":" + path);
+            string id = New(SynFl.TypeOfSynFl.Pelatis, true, Unique("Λάμπρου"));
+            string folder = Path.Combine("docs", id);
+            Directory.CreateDirectory(folder);
+            File.WriteAllText(Path.Combine(folder, "cv 1.txt"), "");
+            try
+            {
+                frmSynFl edit = Ui.Open(new frmSynFl(id, SynFl.TypeOfSynFl.Pelatis));
+                Ui.Get<megaText>(edit, "megaText_WebSite").megaTextBox.Text = "example.org";
+                Ui.Click(edit, "Παρουσίαση του web site");
+                Ui.OnDialog = f =>
+                {
+                    Ui.Get<ListBox>(f, "listBox_Docs").SelectedIndex = 0;
+                    Ui.Click(f, "Άνοιγμα");
+                    f.Close();
+                };
+                Ui.Click(edit, "Έγγραφα");
+                for (int i = 0; i < 100 && (!File.Exists(opened) || File.ReadAllLines(opened).Length < 2); i++)
+                    System.Threading.Thread.Sleep(100);
+                Assert.Equal(new[] { "http://example.org/", Path.Combine(folder, "cv 1.txt") }, File.ReadAllLines(opened));
+                Assert.Empty(Ui.Messages);
+                Assert.True(edit.Visible);
+                edit.Close();
+            }
+            finally
+            {
+                Environment.SetEnvironmentVariable("PATH", path);
+                Directory.Delete(bin, true);
+                Directory.Delete(folder, true);
+            }
+        }
+
+        [Fact]
+        public void ContactIsDeletedFromItsList()
+        {
+            string last = Unique("Δήμου");
+            string id = New(SynFl.TypeOfSynFl.Sxetizomenos, true, last);
+            CallSynFrm list = Ui.Open(new CallSynFrm(SynFl.TypeOfSynFl.Sxetizomenos));
+            Ui.Get<ToolStripComboBox>(list, "search").Text = last;
+            Ui.Click(list, "Αναζήτηση");
+            Ui.Click(list, "Διαγραφή");
+            Assert.Equal(new[] { "Διαγραφή: Να διαγραφεί η εγγραφή ;" }, Ui.Messages);
+            Assert.Equal(0, Ui.Get<DataGridView>(list, "DataGrid").Rows.Count);
+            Assert.NotEqual("", new SynFl().Read(id));
             list.Close();
         }
 

@@ -47,6 +47,11 @@ namespace congress.CallForms
             return new congress.MForms.frmSynFl(id[0], MyType);
         }
 
+        public override string Delete(List<string> id)
+        {
+            return new SynFl().Delete(id[0]);
+        }
+
         /// <summary>
         /// The details of the selected rows as a report.
         /// </summary>

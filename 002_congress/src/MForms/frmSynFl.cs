@@ -161,7 +161,11 @@ namespace congress.MForms
                 // webAddress is non-null only when both checks passed.
                 if (shmell == 0)
                 {
-                    Process.Start(webAddress);
+                    // Under Mono, shell execute of an address throws; the desktop's opener takes it.
+                    if (Environment.OSVersion.Platform == PlatformID.Unix)
+                        Process.Start("xdg-open", webAddress);
+                    else
+                        Process.Start(webAddress);
                 }
                 else
                 {

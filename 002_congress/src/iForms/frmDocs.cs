@@ -57,7 +57,12 @@ namespace congress.iForms
             if (listBox_Docs.SelectedItem == null) return;
             try
             {
-                System.Diagnostics.Process.Start(Path.Combine(folder, listBox_Docs.SelectedItem.ToString()));
+                string file = Path.Combine(folder, listBox_Docs.SelectedItem.ToString());
+                // Under Mono, shell execute of a document fails; the desktop's opener takes it.
+                if (Environment.OSVersion.Platform == PlatformID.Unix)
+                    System.Diagnostics.Process.Start("xdg-open", "\"" + file + "\"");
+                else
+                    System.Diagnostics.Process.Start(file);
             }
             catch (Exception ex)
             {
