@@ -163,9 +163,13 @@ namespace congress.MForms
                 {
                     // Under Mono, shell execute of an address throws; the desktop's opener takes it.
                     if (Environment.OSVersion.Platform == PlatformID.Unix)
+                    {
                         Process.Start("xdg-open", webAddress);
+                    }
                     else
+                    {
                         Process.Start(webAddress);
+                    }
                 }
                 else
                 {
