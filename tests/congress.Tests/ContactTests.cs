@@ -88,7 +88,7 @@ namespace congress.Tests
             Assert.Equal(last + " Άννα", map.Text);
             map.Close();
 
-            Ui.Click(edit, "Κινήσεις");
+            // The movement items stand in their list before the button is ever clicked.
             Ui.Click(edit, "Νέα είσπραξη");
             frmKSy receipt = Application.OpenForms.OfType<frmKSy>().Single();
             Assert.Equal(id, Ui.Get<megaFind>(receipt, "megaFind_idSyn").megaTextBox.Text);
@@ -99,6 +99,15 @@ namespace congress.Tests
             Ui.Click(edit, "Καρτέλλα");
             CallKinKartFrm card = Application.OpenForms.OfType<CallKinKartFrm>().Single();
             Assert.Equal(1, Ui.Get<DataGridView>(card, "DataGrid").Rows.Count);
+            (string kind, string party) started = (null, null);
+            Ui.OnDialog = f =>
+            {
+                started = (Ui.Get<megaCombo>(f, "megaCombo_KoKiKin").megaComboBox.Text, Ui.Get<megaFind>(f, "megaFind_idSyn").megaTextBox.Text);
+                f.Close();
+            };
+            Ui.Click(card, "Νέα εγγραφή");
+            Assert.NotEqual("", started.kind);
+            Assert.Equal(id, started.party);
             card.Close();
             Ui.Click(edit, "Κινήσεις ανα μήνα");
             ksynRepFrm months = Application.OpenForms.OfType<ksynRepFrm>().Single();

@@ -120,6 +120,16 @@ namespace congress.Tests
                 Ui.Click(f, new FilPin().ReadTitle(FilPin.TypeOfPin.ISOZ_Engegrafhs));
                 Assert.Equal(other, ids());
                 f.Close();
+
+                // A stored entry of these kinds shows the cash and series it was saved with.
+                KinFl stored = new KinFl();
+                stored.Fields.KoKiKin.id = Kind(type); stored.Fields.Seira.id = entry.Last(); stored.Fields.Cash.id = "1";
+                Assert.Equal("", stored.Insert());
+                f = Ui.Open(new frmKSy(Kind(type), entry.Last(), stored.Fields.id));
+                cash = Ui.Get<megaCombo>(f, "megaCombo_Cash").megaComboBox;
+                series = Ui.Get<megaCombo>(f, "megaCombo_Seira").megaComboBox;
+                Assert.Equal(("1", false, entry.Last()), ((string)cash.SelectedValue, cash.Enabled, (string)series.SelectedValue));
+                f.Close();
             }
         }
 

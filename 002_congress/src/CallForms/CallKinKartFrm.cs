@@ -52,7 +52,12 @@ namespace congress.CallForms
         public override Form CallForm(List<string> id)
         {
             if (id.Count == 1 && id[0] == "new")
-                return new congress.MForms.frmKSy("new", "", idSyn);
+            {
+                // A new movement needs a kind; it starts with the movement lists' default one.
+                KoKiKin kind = new KoKiKin();
+                kind.Read(KoKiKin.TypeOfKin.Programmatiteoc);
+                return new congress.MForms.frmKSy("new", kind.Fields.id, idSyn);
+            }
             return base.CallForm(id);
         }
     }

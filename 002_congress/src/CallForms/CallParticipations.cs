@@ -87,12 +87,6 @@ namespace congress.CallForms
                 Summary.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter;
                 columnsBase.Add(Summary);         	// Summary
 
-                DataGridViewTextBoxColumn Currency = new DataGridViewTextBoxColumn();
-                Currency.DefaultCellStyle.Format = "# ### ##0.00";
-                Currency.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight;
-                Currency.DefaultCellStyle.Font = new Font(Control.DefaultFont, FontStyle.Bold);
-                columnsBase.Add(Currency);         	// SumCurrency
-
                 columnsBase.Add(new DataGridViewTextBoxColumn());      	// ParfL.Ergodotis
                 columnsBase.Add(new DataGridViewTextBoxColumn());      	// SynKinFl.Name 
                 columnsBase.Add(new DataGridViewTextBoxColumn());      	// ConFl.Name
@@ -172,9 +166,8 @@ namespace congress.CallForms
                 }
             }
 
-            this.idFieldName.Add("id");
-            // This returns the field list, not the column list built above, and it gains one more
-            // "id" on every call.
+            this.idFieldName = new List<string> { "id" };
+            // This returns the key list, "id" alone, not the column list built above.
             return idFieldName;
         }
 
@@ -290,7 +283,7 @@ namespace congress.CallForms
                 if (pl.Update() != "")
                 {
                     MessageBox.Show("Η εγγραφή δεν έγινε !", "Προσοχή σφάλμα !");
-                    GetData(idCon);
+                    GetData("%");
                 }
                 else
                     if (pis.Equals("X"))

@@ -136,8 +136,8 @@ namespace congress.MForms
             var sunMenu = new ToolStripMenuItem("Νέα συμμετοχή !");
             sunMenu.Click += (sender, e) =>
             {
-                var f = new frmParticipations("new", megaFind_IdConFl.megaTextBox.Text);
-                f.ShowDialog();
+                using (var f = new frmParticipations("new", megaFind_IdConFl.megaTextBox.Text))
+                    f.ShowDialog();
             };
 
             var setMenu = new ToolStripDropDownButton("Ρυθμίσεις");

@@ -137,7 +137,10 @@ namespace congress.MForms
                 megaDate_RegistryDate.megaDateBox.Value = DateTime.Now;
             }
             megaText_Ypoloipo.megaTextBox.ReadOnly = true;
-            LoadDefaultsType(new KoKiKin().ReadTypeOfKin(megaCombo_KoKiKin.megaComboBox.SelectedValue.ToString()));
+            // A stored entry got its type's defaults when its type was selected, before its series
+            // and cash were shown; applying them again here would overwrite those.
+            if (id1 == "new")
+                LoadDefaultsType(new KoKiKin().ReadTypeOfKin(megaCombo_KoKiKin.megaComboBox.SelectedValue.ToString()));
         }
 
         public override void UpdateBtn()

@@ -303,8 +303,7 @@ namespace congress.MForms
                 this.CallfrmKinFl(KoKiKin.TypeOfKin.Pliromi_Xreou);
             };
             ToolStripDropDownButton menuView_Kinisis = new ToolStripDropDownButton("Κινήσεις");
-            // The four items are attached only when the button is clicked.
-            menuView_Kinisis.Click += (sender, e) => menuView_Kinisis.DropDownItems.AddRange(new ToolStripItem[] { ViewMenuItem101, ViewMenuItem102, ViewMenuItem103, ViewMenuItem104 });
+            menuView_Kinisis.DropDownItems.AddRange(new ToolStripItem[] { ViewMenuItem101, ViewMenuItem102, ViewMenuItem103, ViewMenuItem104 });
             if (this.id != "new")
             {
                 base.menu.Items.AddRange(new ToolStripItem[] { menuView_Kinisis });
