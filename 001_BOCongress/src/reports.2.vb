@@ -468,13 +468,10 @@ Partial Public Class reports
         Dim Id As List(Of String)
         Public Function getData() As DataTable
             Dim i As Integer = 0
-            Dim SqlWhere As String = " Where "
+            Dim SqlWhere As String = " Where 1 = 0"
             For i = 0 To Id.Count - 1
-                If i > 0 Then
-                    SqlWhere &= " Or "
-                End If
-                ' Ids are ORed together, so every listed customer is returned.
-                SqlWhere &= " Id = '" & SqlText(Id(i)) & "'"
+                ' Ids are ORed together, so every listed customer is returned, and none without ids.
+                SqlWhere &= " Or Id = '" & SqlText(Id(i)) & "'"
             Next
             Dim sqlstr As String = "SELECT * FROM SynFl " & SqlWhere
             Dim dt As DataTable = New datalayer().ReadDataTable(sqlstr, "", "")

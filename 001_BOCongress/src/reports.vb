@@ -93,9 +93,10 @@ Partial Public Class reports
             sdl = New datalayer
             ' SqlOrderBy throws ArgumentException on characters other than word characters,
             ' spaces, dots, commas and brackets.
-            If Order.Trim.Length > 0 Then Order = " Order By " & SqlOrderBy(Order)
+            Dim OrderBy As String = ""
+            If Order.Trim.Length > 0 Then OrderBy = " Order By " & SqlOrderBy(Order)
             SqlString = "SELECT IdSyn, [Name] As DescSyn, KoKiKin, Sum(Summary) As Summary FROM KinFlQry LEFT JOIN SynFl ON IdSyn = SynFl.id "
-            SqlString &= "Where RegistryDate >= " & Evenx & Date_Fst.ToString("yyyy-MM-dd") & Evenx & " And RegistryDate <= " & Evenx & Date_Lst.ToString("yyyy-MM-dd") & Evenx & tit & " Group By  IdSyn, SynFl.[Name], KoKiKin " & Order
+            SqlString &= "Where RegistryDate >= " & Evenx & Date_Fst.ToString("yyyy-MM-dd") & Evenx & " And RegistryDate <= " & Evenx & Date_Lst.ToString("yyyy-MM-dd") & Evenx & tit & " Group By  IdSyn, SynFl.[Name], KoKiKin " & OrderBy
             dtKiniseis = sdl.ReadDataTable(SqlString, "", "")
             i = 0
             KinFl = New KinFl
