@@ -168,7 +168,7 @@ Partial Public Class reports
             End Select
         End Function
         ''' <summary>
-        ''' These prefixes must stay in step with GetDescriptionFromIdPin and GetIndiotita. The
+        ''' These prefixes must stay in step with GetDescriptionFromIdPin and GetIdiotita. The
         ''' returned name goes into SQL unquoted as a column name.
         ''' </summary>
         Public Function GetIdiotitaFromIdPin(IdPin As String) As String
@@ -187,7 +187,7 @@ Partial Public Class reports
                 Return ""
             End If
         End Function
-        Private Function GetIndiotita(type As TypePin)
+        Private Function GetIdiotita(type As TypePin)
             Select Case type
                 Case TypePin.Thesi1
                     Return "Map1"
@@ -205,7 +205,7 @@ Partial Public Class reports
         ''' kept.
         ''' </summary>
         Public Function getData(SynedrioId As String, Ajia As Boolean, type As TypePin, All As Boolean, IdPin As String) As DataTable
-            Dim gindiotita As String = GetIndiotita(type)
+            Dim gidiotita As String = GetIdiotita(type)
             Dim gAnd As String = ""
             Dim dtsql As New datalayer
             Dim SqlString As String = ""
@@ -213,9 +213,9 @@ Partial Public Class reports
             If Ajia Then Ajiasql = "Sum(ParFl.Summary)"
             ' The trailing space keeps this clause apart from the GROUP BY that follows.
             If Not All Then gAnd = " And " & GetIdiotitaFromIdPin(IdPin) & "='" & SqlText(IdPin) & "' "
-            SqlString = "SELECT ParFl." & gindiotita & " As Idiotita, filpin.Name As IdiotitaDesc, " & Ajiasql & " AS SumOfPersons, 0.00 as pososto
-                          From ParFl LEFT OUTER JOIN filpin ON ParFl." & gindiotita & " = filpin.ID Where ParFl.CD <> '1' And idConFl = '" & SqlText(SynedrioId) & "'" & gAnd &
-                        "GROUP BY ParFl." & gindiotita & ", filpin.Name"
+            SqlString = "SELECT ParFl." & gidiotita & " As Idiotita, filpin.Name As IdiotitaDesc, " & Ajiasql & " AS SumOfPersons, 0.00 as pososto
+                          From ParFl LEFT OUTER JOIN filpin ON ParFl." & gidiotita & " = filpin.ID Where ParFl.CD <> '1' And idConFl = '" & SqlText(SynedrioId) & "'" & gAnd &
+                        "GROUP BY ParFl." & gidiotita & ", filpin.Name"
             Dim dt As DataTable = dtsql.ReadDataTable(SqlString, "", "")
             Dim syn As Double = 0
             For l As Integer = 0 To dt.Rows.Count - 1
@@ -275,7 +275,7 @@ Partial Public Class reports
                 dt.Rows.Add(row)
             Next
             Dim gen As New GeneralData
-            Dim genfie As New GeneralData.Fields
+            Dim genfie As GeneralData.Fields
             ' "%" means no category filter in Read.
             genfie = gen.Read(id, "%")
             ' Walking backwards while inserting at 0 leaves the TIM rows in their original order,
@@ -414,7 +414,7 @@ Partial Public Class reports
                         .Pososto = 0
                     End If
                 End With
-                'ΠΡΟ
+                'PRO
                 dt = New DataTable
                 dt = ds.ReadDataTable(sqlstr & " And PRO = '1'", "", "")
                 With res.PRO
@@ -475,9 +475,6 @@ Partial Public Class reports
             Next
             Dim sqlstr As String = "SELECT * FROM SynFl " & SqlWhere
             Dim dt As DataTable = New datalayer().ReadDataTable(sqlstr, "", "")
-            For i = 0 To dt.Rows.Count - 1
-
-            Next
             Return dt
         End Function
     End Class

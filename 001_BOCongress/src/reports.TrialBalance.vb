@@ -23,7 +23,7 @@ Partial Public Class reports
             Dim mydt As New DataTable("mydt")
             Dim Row As DataRow
             Dim sdl As New datalayer
-            Dim Evenx As String
+            Dim DateMark As String
             Dim SqlString As String
             Dim dtKiniseis As DataTable
             Dim i As Integer
@@ -38,26 +38,24 @@ Partial Public Class reports
                 .Add(New DataColumn("pistosi", Type.GetType("System.Double")))
                 .Add(New DataColumn("ypoloipo", Type.GetType("System.Double")))
             End With
-            sdl = New datalayer
             ' dateMark is put on both sides of each yyyy-MM-dd date literal in the two queries
             ' below.
-            Evenx = sdl.dateMark
-            Dim tit As String = ""
+            DateMark = sdl.dateMark
+            Dim KoKiFilter As String = ""
 
             ' KoKi is a LIKE pattern with quotes doubled, and the same filter applies to both
             ' queries.
-            tit &= " And (KoKiKin Like '" & SqlText(KoKi) & "') "
+            KoKiFilter &= " And (KoKiKin Like '" & SqlText(KoKi) & "') "
 
 
             SqlString = "SELECT IdSyn As IdSyn, SynFl.[Name] As DescSyn, KoKiKin, Sum(Summary) As Summary FROM KinFlQry LEFT JOIN SynFl ON IdSyn = SynFl.id "
             ' Strictly before Date_Fst, so a movement on the first day is counted only by the
             ' period query.
-            SqlString &= "Where RegistryDate < " & Evenx & Date_Fst.ToString("yyyy-MM-dd") & Evenx & tit & " Group By  IdSyn, SynFl.[Name], KoKiKin "
+            SqlString &= "Where RegistryDate < " & DateMark & Date_Fst.ToString("yyyy-MM-dd") & DateMark & KoKiFilter & " Group By  IdSyn, SynFl.[Name], KoKiKin "
 
             dtKiniseis = sdl.ReadDataTable(SqlString, "", "")
 
             KinFl = New KinFl
-            cont = False
             ' The query groups by KoKiKin too, so one customer can return several rows; they are
             ' merged into a single mydt row found by a linear search.
             For i = 0 To dtKiniseis.Rows.Count - 1
@@ -90,18 +88,13 @@ Partial Public Class reports
                 End If
             Next i
 
-            sdl = New datalayer
             ' SqlOrderBy throws ArgumentException on characters other than word characters,
             ' spaces, dots, commas and brackets.
             Dim OrderBy As String = ""
             If Order.Trim.Length > 0 Then OrderBy = " Order By " & SqlOrderBy(Order)
             SqlString = "SELECT IdSyn, [Name] As DescSyn, KoKiKin, Sum(Summary) As Summary FROM KinFlQry LEFT JOIN SynFl ON IdSyn = SynFl.id "
-            SqlString &= "Where RegistryDate >= " & Evenx & Date_Fst.ToString("yyyy-MM-dd") & Evenx & " And RegistryDate <= " & Evenx & Date_Lst.ToString("yyyy-MM-dd") & Evenx & tit & " Group By  IdSyn, SynFl.[Name], KoKiKin " & OrderBy
+            SqlString &= "Where RegistryDate >= " & DateMark & Date_Fst.ToString("yyyy-MM-dd") & DateMark & " And RegistryDate <= " & DateMark & Date_Lst.ToString("yyyy-MM-dd") & DateMark & KoKiFilter & " Group By  IdSyn, SynFl.[Name], KoKiKin " & OrderBy
             dtKiniseis = sdl.ReadDataTable(SqlString, "", "")
-            i = 0
-            KinFl = New KinFl
-            j = 0
-            cont = False
             For i = 0 To dtKiniseis.Rows.Count - 1
                 cont = False
                 For j = 0 To mydt.Rows.Count - 1
