@@ -59,7 +59,7 @@ namespace congress.MForms
         private megaText megaText_LastName;
         private megaText megaText_FirstName;
         private megaCombo megaCombo_Kind;
-        private megaText megaText1;
+        private megaText megaText_Area;
 
         public frmSynFl()
         {
@@ -143,8 +143,8 @@ namespace congress.MForms
         /// </summary>
         public override void CustomizeMenu()
         {
-            ToolStripMenuItem item = new ToolStripMenuItem("Παρουσίαση του web site");
-            item.Click += delegate (object sender, EventArgs e) {
+            ToolStripMenuItem webSiteItem = new ToolStripMenuItem("Παρουσίαση του web site");
+            webSiteItem.Click += delegate (object sender, EventArgs e) {
                 int shmell = 0;
                 string epe = "";
                 string webAddress = null;
@@ -176,26 +176,26 @@ namespace congress.MForms
                     MessageBox.Show(epe, "Παρουσίαση Web Site !");
                 }
             };
-            ToolStripMenuItem item2 = new ToolStripMenuItem("Αποστολή eMail");
-            item2.Click += delegate (object sender, EventArgs e) {
+            ToolStripMenuItem eMailItem = new ToolStripMenuItem("Αποστολή eMail");
+            eMailItem.Click += delegate (object sender, EventArgs e) {
                 AlphaFramework framework = new AlphaFramework();
                 FilPin pin = new FilPin();
                 pin.Read("xr007");
-                string fieldValString6 = pin.Fields.Name;
+                string senderEmail = pin.Fields.Name;
                 pin.Read("xr008");
-                string str3 = pin.Fields.Name;
+                string smtpServer = pin.Fields.Name;
                 pin.Read("xr009");
-                string fieldValString5 = pin.Fields.Name;
+                string smtpPassword = pin.Fields.Name;
                 pin.Read("xr010");
                 // A stored value that is not a whole number falls back to 25.
-                int num = 0;
+                int smtpPort = 0;
                 try
                 {
-                    num = int.Parse(pin.Fields.Name);
+                    smtpPort = int.Parse(pin.Fields.Name);
                 }
                 catch
                 {
-                    num = 0x19;
+                    smtpPort = 25;
                 }
                 int shmell = 0;
                 string epe = "";
@@ -211,17 +211,17 @@ namespace congress.MForms
                     epe = epe + "Ο Συναλλασσόμενος δεν έχει eMail !\n";
                     shmell = -1;
                 }
-                if (fieldValString6.Length == 0)
+                if (senderEmail.Length == 0)
                 {
                     epe = epe + "Δεν έχει οριστεί eMail αποστολής !\n";
                     shmell = -1;
                 }
-                if (str3.Length == 0)
+                if (smtpServer.Length == 0)
                 {
                     epe = epe + "Δεν έχει οριστεί outgoing server (smtp) !\n";
                     shmell = -1;
                 }
-                if (fieldValString5.Length == 0)
+                if (smtpPassword.Length == 0)
                 {
                     epe = epe + "Δεν έχει οριστεί password για τον outgoing server (smtp) !\n";
                     shmell = -1;
@@ -234,7 +234,7 @@ namespace congress.MForms
                     // the notes text that becomes the body.
                     if (MessageBox.Show("Ένα αυτόματο email θα σταλεί στην διέυθυνση " + this.megaText_eMail.Text_Textbox + "\n\n" + this.megaText_Memo.Text_Textbox, "Αποστολή email !", MessageBoxButtons.YesNo) == DialogResult.Yes)
                     {
-                        if (framework.SendEmail(this.megaText_eMail.Text_Textbox, pin2.Fields.Name + " email automation system !", this.megaText_Memo.Text_Textbox, fieldValString6, fieldValString5, str3, num))
+                        if (framework.SendEmail(this.megaText_eMail.Text_Textbox, pin2.Fields.Name + " email automation system !", this.megaText_Memo.Text_Textbox, senderEmail, smtpPassword, smtpServer, smtpPort))
                         {
                             MessageBox.Show("Email sended !", "Αποστολή email !");
                         }
@@ -249,8 +249,8 @@ namespace congress.MForms
                     MessageBox.Show(epe, "Αποστολή email !");
                 }
             };
-            ToolStripMenuItem item3 = new ToolStripMenuItem("Εντοπισμός στον χάρτη");
-            item3.Click += delegate (object sender, EventArgs e) {
+            ToolStripMenuItem locateItem = new ToolStripMenuItem("Εντοπισμός στον χάρτη");
+            locateItem.Click += delegate (object sender, EventArgs e) {
                 List<string> id_ = new List<string> {
                     this.megaText_id.Text_Textbox
                 };
@@ -266,8 +266,8 @@ namespace congress.MForms
                 };
                 map.Show();
             };
-            ToolStripMenuItem item4 = new ToolStripMenuItem("Έγγραφα");
-            item4.Click += delegate (object sender, EventArgs e) {
+            ToolStripMenuItem documentsItem = new ToolStripMenuItem("Έγγραφα");
+            documentsItem.Click += delegate (object sender, EventArgs e) {
                 // Documents are keyed by the stored code, so a record that was never saved has
                 // none to attach to.
                 if (this.id.Equals("new"))
@@ -281,7 +281,7 @@ namespace congress.MForms
                 }
             };
             ToolStripDropDownButton MyDD = new ToolStripDropDownButton("Ενέργειες");
-            MyDD.DropDownItems.AddRange(new ToolStripItem[] { item, item2, item3, item4 });
+            MyDD.DropDownItems.AddRange(new ToolStripItem[] { webSiteItem, eMailItem, locateItem, documentsItem });
             if (this.id != "new")
             {
                 base.menu.Items.AddRange(new ToolStripItem[] { MyDD });
@@ -308,25 +308,25 @@ namespace congress.MForms
             {
                 base.menu.Items.AddRange(new ToolStripItem[] { menuView_Kinisis });
             }
-            ToolStripMenuItem item7 = new ToolStripMenuItem("Καρτέλλα");
-            item7.Click += delegate (object sender, EventArgs e) {
-                CallKinKartFrm frm1 = new CallKinKartFrm(this.id) {
+            ToolStripMenuItem cardItem = new ToolStripMenuItem("Καρτέλλα");
+            cardItem.Click += delegate (object sender, EventArgs e) {
+                CallKinKartFrm card = new CallKinKartFrm(this.id) {
                     MdiParent = base.ParentForm
                 };
-                frm1.Show();
+                card.Show();
             };
-            ToolStripMenuItem item8 = new ToolStripMenuItem("Κινήσεις ανα μήνα");
-            item8.Click += delegate (object sender, EventArgs e) {
+            ToolStripMenuItem monthlyItem = new ToolStripMenuItem("Κινήσεις ανα μήνα");
+            monthlyItem.Click += delegate (object sender, EventArgs e) {
                 List<string> msg_id = new List<string> {
                     this.id
                 };
                 List<string> msg_senderName = new List<string> {
                     this.megaText_Name.Text_Textbox
                 };
-                ksynRepFrm frm6 = new ksynRepFrm(msg_id, msg_senderName) {
+                ksynRepFrm monthly = new ksynRepFrm(msg_id, msg_senderName) {
                     MdiParent = base.ParentForm
                 };
-                frm6.Show();
+                monthly.Show();
             };
             // The item stays disabled in every case; for customers it is only made visible.
             ToolStripMenuItem MenuIcon = new ToolStripMenuItem("Συμμετοχές σε συνέδρια !") {
@@ -340,36 +340,36 @@ namespace congress.MForms
             MenuIcon.Click += delegate (object sender, EventArgs e) {
             };
             ToolStripDropDownButton MyDD2 = new ToolStripDropDownButton("Παρουσιάσεις");
-            MyDD2.DropDownItems.AddRange(new ToolStripItem[] { item7, item8, MenuIcon });
+            MyDD2.DropDownItems.AddRange(new ToolStripItem[] { cardItem, monthlyItem, MenuIcon });
             if (this.id != "new")
             {
                 base.menu.Items.AddRange(new ToolStripItem[] { MyDD2 });
             }
             if (this.mytype == SynFl.TypeOfSynFl.Pelatis)
             {
-                ToolStripMenuItem item11 = new ToolStripMenuItem("Ιδιότητα");
-                item11.Click += delegate (object sender, EventArgs e) {
+                ToolStripMenuItem idiotitaItem = new ToolStripMenuItem("Ιδιότητα");
+                idiotitaItem.Click += delegate (object sender, EventArgs e) {
                     this.CallfrmPinFl(FilPin.TypeOfPin.Idiotites, this.megaCombo_Idiotita.megaComboBox);
                 };
-                ToolStripMenuItem item12 = new ToolStripMenuItem("Ειδικότητα");
-                item12.Click += delegate (object sender, EventArgs e) {
+                ToolStripMenuItem eidikotitaItem = new ToolStripMenuItem("Ειδικότητα");
+                eidikotitaItem.Click += delegate (object sender, EventArgs e) {
                     this.CallfrmPinFl(FilPin.TypeOfPin.Eidikotites, this.megaCombo_Eidikotita.megaComboBox);
                 };
-                ToolStripMenuItem item13 = new ToolStripMenuItem("Θέση");
-                item13.Click += delegate (object sender, EventArgs e) {
+                ToolStripMenuItem mapItem = new ToolStripMenuItem("Θέση");
+                mapItem.Click += delegate (object sender, EventArgs e) {
                     this.CallfrmPinFl(FilPin.TypeOfPin.Thesis, this.megaCombo_Map.megaComboBox);
                 };
-                ToolStripMenuItem item14 = new ToolStripMenuItem("Θέση 2");
-                item14.Click += delegate (object sender, EventArgs e) {
+                ToolStripMenuItem map1Item = new ToolStripMenuItem("Θέση 2");
+                map1Item.Click += delegate (object sender, EventArgs e) {
                     this.CallfrmPinFl(FilPin.TypeOfPin.Enotites, this.megaCombo_Map1.megaComboBox);
                 };
-                ToolStripMenuItem item15 = new ToolStripMenuItem("Φορέας");
-                item15.Click += delegate (object sender, EventArgs e) {
+                ToolStripMenuItem foreasItem = new ToolStripMenuItem("Φορέας");
+                foreasItem.Click += delegate (object sender, EventArgs e) {
                     new CallPinFrm(FilPin.TypeOfPin.Ergodotis).ShowDialog();
                 };
-                ToolStripDropDownButton button2 = new ToolStripDropDownButton("Ρυθμίσεις");
-                button2.DropDownItems.AddRange(new ToolStripItem[] { item11, item12, item13, item14, item15 });
-                base.menu.Items.AddRange(new ToolStripItem[] { button2 });
+                ToolStripDropDownButton settingsMenu = new ToolStripDropDownButton("Ρυθμίσεις");
+                settingsMenu.DropDownItems.AddRange(new ToolStripItem[] { idiotitaItem, eidikotitaItem, mapItem, map1Item, foreasItem });
+                base.menu.Items.AddRange(new ToolStripItem[] { settingsMenu });
             }
         }
 
@@ -430,7 +430,7 @@ namespace congress.MForms
             this.megaCombo_Status = new megaCombo();
             this.megaText_LastName = new megaText();
             this.megaText_FirstName = new megaText();
-            this.megaText1 = new megaText();
+            this.megaText_Area = new megaText();
             this.tableLayoutPanel1 = new TableLayoutPanel();
             base.tabControl1.SuspendLayout();
             base.Page1.SuspendLayout();
@@ -443,17 +443,17 @@ namespace congress.MForms
             base.SuspendLayout();
             base.tabControl1.Controls.Add(this.Page3);
             base.tabControl1.Controls.Add(this.Page2);
-            base.tabControl1.Size = new System.Drawing.Size(0x2bd, 0x22f);
+            base.tabControl1.Size = new System.Drawing.Size(701, 559);
             base.tabControl1.Controls.SetChildIndex(this.Page2, 0);
             base.tabControl1.Controls.SetChildIndex(this.Page3, 0);
             base.tabControl1.Controls.SetChildIndex(base.Page1, 0);
             base.Page1.Controls.Add(this.tableLayoutPanel1);
-            base.Page1.Size = new System.Drawing.Size(0x2b5, 0x215);
+            base.Page1.Size = new System.Drawing.Size(693, 533);
             base.Page1.Text = "ταυτότητα εγγραφής";
             this.Page2.Controls.Add(this.tableLayoutPanel4);
-            this.Page2.Location = new System.Drawing.Point(4, 0x16);
+            this.Page2.Location = new System.Drawing.Point(4, 22);
             this.Page2.Name = "Page2";
-            this.Page2.Size = new System.Drawing.Size(0x2b2, 0x1ba);
+            this.Page2.Size = new System.Drawing.Size(690, 442);
             this.Page2.TabIndex = 1;
             this.Page2.Text = "φορολογικα στοιχεία";
             this.Page2.UseVisualStyleBackColor = true;
@@ -471,8 +471,8 @@ namespace congress.MForms
             this.tableLayoutPanel4.RowStyles.Add(new RowStyle(SizeType.Percent, 50f));
             this.tableLayoutPanel4.RowStyles.Add(new RowStyle(SizeType.Percent, 50f));
             this.tableLayoutPanel4.RowStyles.Add(new RowStyle(SizeType.Absolute, 20f));
-            this.tableLayoutPanel4.Size = new System.Drawing.Size(0x2b2, 0x71);
-            this.tableLayoutPanel4.TabIndex = 0xca;
+            this.tableLayoutPanel4.Size = new System.Drawing.Size(690, 113);
+            this.tableLayoutPanel4.TabIndex = 202;
             this.megaCombo_KindOfTax.AutoSize = true;
             this.megaCombo_KindOfTax.datafield = "KindOfTax";
             this.megaCombo_KindOfTax.DataSource = null;
@@ -480,7 +480,7 @@ namespace congress.MForms
             this.megaCombo_KindOfTax.Dock = DockStyle.Top;
             this.megaCombo_KindOfTax.Location = new System.Drawing.Point(3, 3);
             this.megaCombo_KindOfTax.Name = "megaCombo_KindOfTax";
-            this.megaCombo_KindOfTax.Size = new System.Drawing.Size(0x153, 0x2f);
+            this.megaCombo_KindOfTax.Size = new System.Drawing.Size(339, 47);
             this.megaCombo_KindOfTax.TabIndex = 0;
             this.megaCombo_KindOfTax.Text_Label = "ΦΠΑ";
             this.megaCombo_KindOfTax.Text_Textbox = "";
@@ -488,9 +488,9 @@ namespace congress.MForms
             this.megaText_DOY.AutoSize = true;
             this.megaText_DOY.datafield = "DOY";
             this.megaText_DOY.Dock = DockStyle.Top;
-            this.megaText_DOY.Location = new System.Drawing.Point(3, 0x3b);
+            this.megaText_DOY.Location = new System.Drawing.Point(3, 59);
             this.megaText_DOY.Name = "megaText_DOY";
-            this.megaText_DOY.Size = new System.Drawing.Size(0x153, 0x2e);
+            this.megaText_DOY.Size = new System.Drawing.Size(339, 46);
             this.megaText_DOY.TabIndex = 2;
             this.megaText_DOY.Text_Default = null;
             this.megaText_DOY.Text_Height = 20;
@@ -503,9 +503,9 @@ namespace congress.MForms
             this.megaText_AFM.AutoSize = true;
             this.megaText_AFM.datafield = "AFM";
             this.megaText_AFM.Dock = DockStyle.Top;
-            this.megaText_AFM.Location = new System.Drawing.Point(0x15c, 3);
+            this.megaText_AFM.Location = new System.Drawing.Point(348, 3);
             this.megaText_AFM.Name = "megaText_AFM";
-            this.megaText_AFM.Size = new System.Drawing.Size(0x153, 0x2e);
+            this.megaText_AFM.Size = new System.Drawing.Size(339, 46);
             this.megaText_AFM.TabIndex = 1;
             this.megaText_AFM.Text_Default = null;
             this.megaText_AFM.Text_Height = 20;
@@ -518,9 +518,9 @@ namespace congress.MForms
             this.megaText_Occupation.AutoSize = true;
             this.megaText_Occupation.datafield = "Occupation";
             this.megaText_Occupation.Dock = DockStyle.Top;
-            this.megaText_Occupation.Location = new System.Drawing.Point(0x15c, 0x3b);
+            this.megaText_Occupation.Location = new System.Drawing.Point(348, 59);
             this.megaText_Occupation.Name = "megaText_Occupation";
-            this.megaText_Occupation.Size = new System.Drawing.Size(0x153, 0x2e);
+            this.megaText_Occupation.Size = new System.Drawing.Size(339, 46);
             this.megaText_Occupation.TabIndex = 3;
             this.megaText_Occupation.Text_Default = null;
             this.megaText_Occupation.Text_Height = 20;
@@ -548,17 +548,17 @@ namespace congress.MForms
             this.tableLayoutPanel3.RowStyles.Add(new RowStyle(SizeType.Percent, 25f));
             this.tableLayoutPanel3.RowStyles.Add(new RowStyle(SizeType.Percent, 25f));
             this.tableLayoutPanel3.RowStyles.Add(new RowStyle(SizeType.Percent, 25f));
-            this.tableLayoutPanel3.Size = new System.Drawing.Size(0x2b2, 0xe2);
-            this.tableLayoutPanel3.TabIndex = 0xc9;
+            this.tableLayoutPanel3.Size = new System.Drawing.Size(690, 226);
+            this.tableLayoutPanel3.TabIndex = 201;
             this.megaCombo_Kind.AutoSize = true;
             this.megaCombo_Kind.datafield = "Kind";
             this.megaCombo_Kind.DataSource = null;
             this.megaCombo_Kind.DisplayMember = "Name";
             this.megaCombo_Kind.Dock = DockStyle.Top;
             this.megaCombo_Kind.Enabled = false;
-            this.megaCombo_Kind.Location = new System.Drawing.Point(0x15c, 0xab);
+            this.megaCombo_Kind.Location = new System.Drawing.Point(348, 171);
             this.megaCombo_Kind.Name = "megaCombo_Kind";
-            this.megaCombo_Kind.Size = new System.Drawing.Size(0x153, 0x2f);
+            this.megaCombo_Kind.Size = new System.Drawing.Size(339, 47);
             this.megaCombo_Kind.TabIndex = 11;
             this.megaCombo_Kind.Text_Label = "Τύπος";
             this.megaCombo_Kind.Text_Textbox = "";
@@ -567,9 +567,9 @@ namespace congress.MForms
             this.megaFind_idErgodotis.datafield = "Ergodotis";
             this.megaFind_idErgodotis.DisplayMember = "Name";
             this.megaFind_idErgodotis.Dock = DockStyle.Top;
-            this.megaFind_idErgodotis.Location = new System.Drawing.Point(3, 0xab);
+            this.megaFind_idErgodotis.Location = new System.Drawing.Point(3, 171);
             this.megaFind_idErgodotis.Name = "megaFind_idErgodotis";
-            this.megaFind_idErgodotis.Size = new System.Drawing.Size(0x153, 0x2e);
+            this.megaFind_idErgodotis.Size = new System.Drawing.Size(339, 46);
             this.megaFind_idErgodotis.TabIndex = 5;
             this.megaFind_idErgodotis.Text_Default = null;
             this.megaFind_idErgodotis.Text_Height = 20;
@@ -583,9 +583,9 @@ namespace congress.MForms
             this.megaText_Map2.AutoSize = true;
             this.megaText_Map2.datafield = "Map2";
             this.megaText_Map2.Dock = DockStyle.Top;
-            this.megaText_Map2.Location = new System.Drawing.Point(0x15c, 0x73);
+            this.megaText_Map2.Location = new System.Drawing.Point(348, 115);
             this.megaText_Map2.Name = "megaText_Map2";
-            this.megaText_Map2.Size = new System.Drawing.Size(0x153, 0x2e);
+            this.megaText_Map2.Size = new System.Drawing.Size(339, 46);
             this.megaText_Map2.TabIndex = 4;
             this.megaText_Map2.Text_Default = null;
             this.megaText_Map2.Text_Height = 20;
@@ -600,9 +600,9 @@ namespace congress.MForms
             this.megaCombo_Map1.DataSource = null;
             this.megaCombo_Map1.DisplayMember = "Name";
             this.megaCombo_Map1.Dock = DockStyle.Top;
-            this.megaCombo_Map1.Location = new System.Drawing.Point(3, 0x73);
+            this.megaCombo_Map1.Location = new System.Drawing.Point(3, 115);
             this.megaCombo_Map1.Name = "megaCombo_Map1";
-            this.megaCombo_Map1.Size = new System.Drawing.Size(0x153, 0x2f);
+            this.megaCombo_Map1.Size = new System.Drawing.Size(339, 47);
             this.megaCombo_Map1.TabIndex = 3;
             this.megaCombo_Map1.Text_Label = "Θέση 1";
             this.megaCombo_Map1.Text_Textbox = "";
@@ -614,7 +614,7 @@ namespace congress.MForms
             this.megaCombo_Idiotita.Dock = DockStyle.Top;
             this.megaCombo_Idiotita.Location = new System.Drawing.Point(3, 3);
             this.megaCombo_Idiotita.Name = "megaCombo_Idiotita";
-            this.megaCombo_Idiotita.Size = new System.Drawing.Size(0x153, 0x2f);
+            this.megaCombo_Idiotita.Size = new System.Drawing.Size(339, 47);
             this.megaCombo_Idiotita.TabIndex = 0;
             this.megaCombo_Idiotita.Text_Label = "Ιδιότητα (με προσδιορισμό τιμής συμμετοχής)";
             this.megaCombo_Idiotita.Text_Textbox = "";
@@ -624,9 +624,9 @@ namespace congress.MForms
             this.megaCombo_Eidikotita.DataSource = null;
             this.megaCombo_Eidikotita.DisplayMember = "Name";
             this.megaCombo_Eidikotita.Dock = DockStyle.Top;
-            this.megaCombo_Eidikotita.Location = new System.Drawing.Point(3, 0x3b);
+            this.megaCombo_Eidikotita.Location = new System.Drawing.Point(3, 59);
             this.megaCombo_Eidikotita.Name = "megaCombo_Eidikotita";
-            this.megaCombo_Eidikotita.Size = new System.Drawing.Size(0x153, 0x2f);
+            this.megaCombo_Eidikotita.Size = new System.Drawing.Size(339, 47);
             this.megaCombo_Eidikotita.TabIndex = 1;
             this.megaCombo_Eidikotita.Text_Label = "Ειδικότητα";
             this.megaCombo_Eidikotita.Text_Textbox = "";
@@ -636,32 +636,32 @@ namespace congress.MForms
             this.megaCombo_Map.DataSource = null;
             this.megaCombo_Map.DisplayMember = "Name";
             this.megaCombo_Map.Dock = DockStyle.Top;
-            this.megaCombo_Map.Location = new System.Drawing.Point(0x15c, 0x3b);
+            this.megaCombo_Map.Location = new System.Drawing.Point(348, 59);
             this.megaCombo_Map.Name = "megaCombo_Map";
-            this.megaCombo_Map.Size = new System.Drawing.Size(0x153, 0x2f);
+            this.megaCombo_Map.Size = new System.Drawing.Size(339, 47);
             this.megaCombo_Map.TabIndex = 2;
             this.megaCombo_Map.Text_Label = "Θέση";
             this.megaCombo_Map.Text_Textbox = "";
             this.megaCombo_Map.ValueMember = "id";
             this.Page3.Controls.Add(this.tableLayoutPanel3);
-            this.Page3.Location = new System.Drawing.Point(4, 0x16);
+            this.Page3.Location = new System.Drawing.Point(4, 22);
             this.Page3.Name = "Page3";
-            this.Page3.Size = new System.Drawing.Size(0x2b2, 0x1ba);
+            this.Page3.Size = new System.Drawing.Size(690, 442);
             this.Page3.TabIndex = 2;
             this.Page3.Text = "κατηγοριοποίηση";
             this.Page3.UseVisualStyleBackColor = true;
             this.megaText_Memo.AutoSize = true;
             this.megaText_Memo.datafield = "Memo";
             this.megaText_Memo.Dock = DockStyle.Fill;
-            this.megaText_Memo.Location = new System.Drawing.Point(3, 0x161);
+            this.megaText_Memo.Location = new System.Drawing.Point(3, 353);
             this.megaText_Memo.Name = "megaText_Memo";
-            this.megaText_Memo.Size = new System.Drawing.Size(0x2a9, 0xab);
+            this.megaText_Memo.Size = new System.Drawing.Size(681, 171);
             this.megaText_Memo.TabIndex = 12;
             this.megaText_Memo.Text_Default = null;
             this.megaText_Memo.Text_Height = 140;
             this.megaText_Memo.Text_IsNumber = false;
             this.megaText_Memo.Text_Label = "σημειώσεις";
-            this.megaText_Memo.Text_MaxLength = 0x708;
+            this.megaText_Memo.Text_MaxLength = 1800;
             this.megaText_Memo.Text_Multiline = true;
             this.megaText_Memo.Text_ScrollBars = ScrollBars.Both;
             this.megaText_Memo.Text_Textbox = "";
@@ -679,7 +679,7 @@ namespace congress.MForms
             this.tableLayoutPanel2.Controls.Add(this.megaCombo_Status, 1, 5);
             this.tableLayoutPanel2.Controls.Add(this.megaText_LastName, 1, 1);
             this.tableLayoutPanel2.Controls.Add(this.megaText_FirstName, 0, 1);
-            this.tableLayoutPanel2.Controls.Add(this.megaText1, 1, 4);
+            this.tableLayoutPanel2.Controls.Add(this.megaText_Area, 1, 4);
             this.tableLayoutPanel2.Dock = DockStyle.Fill;
             this.tableLayoutPanel2.Location = new System.Drawing.Point(3, 3);
             this.tableLayoutPanel2.Name = "tableLayoutPanel2";
@@ -691,14 +691,14 @@ namespace congress.MForms
             this.tableLayoutPanel2.RowStyles.Add(new RowStyle(SizeType.Absolute, 55f));
             this.tableLayoutPanel2.RowStyles.Add(new RowStyle(SizeType.Absolute, 55f));
             this.tableLayoutPanel2.RowStyles.Add(new RowStyle(SizeType.Absolute, 20f));
-            this.tableLayoutPanel2.Size = new System.Drawing.Size(0x2a9, 0x158);
+            this.tableLayoutPanel2.Size = new System.Drawing.Size(681, 344);
             this.tableLayoutPanel2.TabIndex = 1;
             this.megaText_AddressJob.AutoSize = true;
             this.megaText_AddressJob.datafield = "AddressJob";
             this.megaText_AddressJob.Dock = DockStyle.Top;
-            this.megaText_AddressJob.Location = new System.Drawing.Point(0x157, 0x71);
+            this.megaText_AddressJob.Location = new System.Drawing.Point(343, 113);
             this.megaText_AddressJob.Name = "megaText_AddressJob";
-            this.megaText_AddressJob.Size = new System.Drawing.Size(0x14f, 0x2e);
+            this.megaText_AddressJob.Size = new System.Drawing.Size(335, 46);
             this.megaText_AddressJob.TabIndex = 5;
             this.megaText_AddressJob.Text_Default = null;
             this.megaText_AddressJob.Text_Height = 20;
@@ -711,9 +711,9 @@ namespace congress.MForms
             this.megaText_PhoneNo.AutoSize = true;
             this.megaText_PhoneNo.datafield = "PhoneNo";
             this.megaText_PhoneNo.Dock = DockStyle.Top;
-            this.megaText_PhoneNo.Location = new System.Drawing.Point(3, 0xa8);
+            this.megaText_PhoneNo.Location = new System.Drawing.Point(3, 168);
             this.megaText_PhoneNo.Name = "megaText_PhoneNo";
-            this.megaText_PhoneNo.Size = new System.Drawing.Size(0x14e, 0x2e);
+            this.megaText_PhoneNo.Size = new System.Drawing.Size(334, 46);
             this.megaText_PhoneNo.TabIndex = 6;
             this.megaText_PhoneNo.Text_Default = null;
             this.megaText_PhoneNo.Text_Height = 20;
@@ -726,9 +726,9 @@ namespace congress.MForms
             this.megaText_PhoneNoJob.AutoSize = true;
             this.megaText_PhoneNoJob.datafield = "PhoneNoJob";
             this.megaText_PhoneNoJob.Dock = DockStyle.Top;
-            this.megaText_PhoneNoJob.Location = new System.Drawing.Point(3, 0x71);
+            this.megaText_PhoneNoJob.Location = new System.Drawing.Point(3, 113);
             this.megaText_PhoneNoJob.Name = "megaText_PhoneNoJob";
-            this.megaText_PhoneNoJob.Size = new System.Drawing.Size(0x14e, 0x2e);
+            this.megaText_PhoneNoJob.Size = new System.Drawing.Size(334, 46);
             this.megaText_PhoneNoJob.TabIndex = 4;
             this.megaText_PhoneNoJob.Text_Default = null;
             this.megaText_PhoneNoJob.Text_Height = 20;
@@ -743,7 +743,7 @@ namespace congress.MForms
             this.megaText_id.Dock = DockStyle.Top;
             this.megaText_id.Location = new System.Drawing.Point(3, 3);
             this.megaText_id.Name = "megaText_id";
-            this.megaText_id.Size = new System.Drawing.Size(0x14e, 0x2e);
+            this.megaText_id.Size = new System.Drawing.Size(334, 46);
             this.megaText_id.TabIndex = 13;
             this.megaText_id.Text_Default = null;
             this.megaText_id.Text_Height = 20;
@@ -756,9 +756,9 @@ namespace congress.MForms
             this.megaText_Name.AutoSize = true;
             this.megaText_Name.datafield = "Name";
             this.megaText_Name.Dock = DockStyle.Top;
-            this.megaText_Name.Location = new System.Drawing.Point(0x157, 3);
+            this.megaText_Name.Location = new System.Drawing.Point(343, 3);
             this.megaText_Name.Name = "megaText_Name";
-            this.megaText_Name.Size = new System.Drawing.Size(0x14f, 0x2e);
+            this.megaText_Name.Size = new System.Drawing.Size(335, 46);
             this.megaText_Name.TabIndex = 1;
             this.megaText_Name.Text_Default = null;
             this.megaText_Name.Text_Height = 20;
@@ -771,9 +771,9 @@ namespace congress.MForms
             this.megaText_Address.AutoSize = true;
             this.megaText_Address.datafield = "Address";
             this.megaText_Address.Dock = DockStyle.Top;
-            this.megaText_Address.Location = new System.Drawing.Point(0x157, 0xa8);
+            this.megaText_Address.Location = new System.Drawing.Point(343, 168);
             this.megaText_Address.Name = "megaText_Address";
-            this.megaText_Address.Size = new System.Drawing.Size(0x14f, 0x2e);
+            this.megaText_Address.Size = new System.Drawing.Size(335, 46);
             this.megaText_Address.TabIndex = 7;
             this.megaText_Address.Text_Default = null;
             this.megaText_Address.Text_Height = 20;
@@ -786,9 +786,9 @@ namespace congress.MForms
             this.megaText_WebSite.AutoSize = true;
             this.megaText_WebSite.datafield = "WebSite";
             this.megaText_WebSite.Dock = DockStyle.Top;
-            this.megaText_WebSite.Location = new System.Drawing.Point(3, 0x116);
+            this.megaText_WebSite.Location = new System.Drawing.Point(3, 278);
             this.megaText_WebSite.Name = "megaText_WebSite";
-            this.megaText_WebSite.Size = new System.Drawing.Size(0x14e, 0x2e);
+            this.megaText_WebSite.Size = new System.Drawing.Size(334, 46);
             this.megaText_WebSite.TabIndex = 9;
             this.megaText_WebSite.Text_Default = null;
             this.megaText_WebSite.Text_Height = 20;
@@ -801,9 +801,9 @@ namespace congress.MForms
             this.megaText_eMail.AutoSize = true;
             this.megaText_eMail.datafield = "eMail";
             this.megaText_eMail.Dock = DockStyle.Top;
-            this.megaText_eMail.Location = new System.Drawing.Point(3, 0xdf);
+            this.megaText_eMail.Location = new System.Drawing.Point(3, 223);
             this.megaText_eMail.Name = "megaText_eMail";
-            this.megaText_eMail.Size = new System.Drawing.Size(0x14e, 0x2e);
+            this.megaText_eMail.Size = new System.Drawing.Size(334, 46);
             this.megaText_eMail.TabIndex = 8;
             this.megaText_eMail.Text_Default = null;
             this.megaText_eMail.Text_Height = 20;
@@ -818,9 +818,9 @@ namespace congress.MForms
             this.megaCombo_Status.DataSource = null;
             this.megaCombo_Status.DisplayMember = "Name";
             this.megaCombo_Status.Dock = DockStyle.Top;
-            this.megaCombo_Status.Location = new System.Drawing.Point(0x157, 0x116);
+            this.megaCombo_Status.Location = new System.Drawing.Point(343, 278);
             this.megaCombo_Status.Name = "megaCombo_Status";
-            this.megaCombo_Status.Size = new System.Drawing.Size(0x14f, 0x2f);
+            this.megaCombo_Status.Size = new System.Drawing.Size(335, 47);
             this.megaCombo_Status.TabIndex = 11;
             this.megaCombo_Status.Text_Label = "Status";
             this.megaCombo_Status.Text_Textbox = "";
@@ -828,48 +828,48 @@ namespace congress.MForms
             this.megaText_LastName.AutoSize = true;
             this.megaText_LastName.datafield = "LastName";
             this.megaText_LastName.Dock = DockStyle.Top;
-            this.megaText_LastName.Location = new System.Drawing.Point(0x157, 0x3a);
+            this.megaText_LastName.Location = new System.Drawing.Point(343, 58);
             this.megaText_LastName.Name = "megaText_LastName";
-            this.megaText_LastName.Size = new System.Drawing.Size(0x14f, 0x2e);
+            this.megaText_LastName.Size = new System.Drawing.Size(335, 46);
             this.megaText_LastName.TabIndex = 3;
             this.megaText_LastName.Text_Default = null;
             this.megaText_LastName.Text_Height = 20;
             this.megaText_LastName.Text_IsNumber = false;
             this.megaText_LastName.Text_Label = "Επίθετο";
-            this.megaText_LastName.Text_MaxLength = 0x7fff;
+            this.megaText_LastName.Text_MaxLength = 32767;
             this.megaText_LastName.Text_Multiline = false;
             this.megaText_LastName.Text_ScrollBars = ScrollBars.None;
             this.megaText_LastName.Text_Textbox = "";
             this.megaText_FirstName.AutoSize = true;
             this.megaText_FirstName.datafield = "FirstName";
             this.megaText_FirstName.Dock = DockStyle.Top;
-            this.megaText_FirstName.Location = new System.Drawing.Point(3, 0x3a);
+            this.megaText_FirstName.Location = new System.Drawing.Point(3, 58);
             this.megaText_FirstName.Name = "megaText_FirstName";
-            this.megaText_FirstName.Size = new System.Drawing.Size(0x14e, 0x2e);
+            this.megaText_FirstName.Size = new System.Drawing.Size(334, 46);
             this.megaText_FirstName.TabIndex = 2;
             this.megaText_FirstName.Text_Default = null;
             this.megaText_FirstName.Text_Height = 20;
             this.megaText_FirstName.Text_IsNumber = false;
             this.megaText_FirstName.Text_Label = "Όνομα";
-            this.megaText_FirstName.Text_MaxLength = 0x7fff;
+            this.megaText_FirstName.Text_MaxLength = 32767;
             this.megaText_FirstName.Text_Multiline = false;
             this.megaText_FirstName.Text_ScrollBars = ScrollBars.None;
             this.megaText_FirstName.Text_Textbox = "";
-            this.megaText1.AutoSize = true;
-            this.megaText1.datafield = "Area";
-            this.megaText1.Dock = DockStyle.Top;
-            this.megaText1.Location = new System.Drawing.Point(0x157, 0xdf);
-            this.megaText1.Name = "megaText1";
-            this.megaText1.Size = new System.Drawing.Size(0x14f, 0x2e);
-            this.megaText1.TabIndex = 12;
-            this.megaText1.Text_Default = null;
-            this.megaText1.Text_Height = 20;
-            this.megaText1.Text_IsNumber = false;
-            this.megaText1.Text_Label = "περιοχή (πόλη)";
-            this.megaText1.Text_MaxLength = 0x7fff;
-            this.megaText1.Text_Multiline = false;
-            this.megaText1.Text_ScrollBars = ScrollBars.None;
-            this.megaText1.Text_Textbox = "";
+            this.megaText_Area.AutoSize = true;
+            this.megaText_Area.datafield = "Area";
+            this.megaText_Area.Dock = DockStyle.Top;
+            this.megaText_Area.Location = new System.Drawing.Point(343, 223);
+            this.megaText_Area.Name = "megaText_Area";
+            this.megaText_Area.Size = new System.Drawing.Size(335, 46);
+            this.megaText_Area.TabIndex = 12;
+            this.megaText_Area.Text_Default = null;
+            this.megaText_Area.Text_Height = 20;
+            this.megaText_Area.Text_IsNumber = false;
+            this.megaText_Area.Text_Label = "περιοχή (πόλη)";
+            this.megaText_Area.Text_MaxLength = 32767;
+            this.megaText_Area.Text_Multiline = false;
+            this.megaText_Area.Text_ScrollBars = ScrollBars.None;
+            this.megaText_Area.Text_Textbox = "";
             this.tableLayoutPanel1.ColumnCount = 1;
             this.tableLayoutPanel1.ColumnStyles.Add(new ColumnStyle(SizeType.Percent, 100f));
             this.tableLayoutPanel1.Controls.Add(this.tableLayoutPanel2, 0, 0);
@@ -880,11 +880,11 @@ namespace congress.MForms
             this.tableLayoutPanel1.RowCount = 2;
             this.tableLayoutPanel1.RowStyles.Add(new RowStyle(SizeType.Absolute, 350f));
             this.tableLayoutPanel1.RowStyles.Add(new RowStyle());
-            this.tableLayoutPanel1.Size = new System.Drawing.Size(0x2af, 0x20f);
+            this.tableLayoutPanel1.Size = new System.Drawing.Size(687, 527);
             this.tableLayoutPanel1.TabIndex = 0;
             base.AutoScaleDimensions = new System.Drawing.SizeF(6f, 13f);
             base.AutoScaleMode = AutoScaleMode.Font;
-            base.ClientSize = new System.Drawing.Size(0x2bd, 0x245);
+            base.ClientSize = new System.Drawing.Size(701, 581);
             base.Name = "frmSynFl";
             this.Text = "συναλλασσόμενοι";
             base.tabControl1.ResumeLayout(false);
@@ -995,9 +995,9 @@ namespace congress.MForms
         private void setFormsGlobals()
         {
             base.Name = "frmSynFl_" + this.mytype.ToString();
-            ((def)this).BO = Program.@global.BO_Global;
-            ((def)this).EXE = Program.@global.Exe_Global;
-            Program.@global.InputBoxText = "";
+            BO = Program.global.BO_Global;
+            EXE = Program.global.Exe_Global;
+            Program.global.InputBoxText = "";
             // Focus is moved by queued TAB keystrokes counted against the current tab order.
             // Changing any TabIndex, or adding or removing a control, shifts where each of these
             // lands.
@@ -1084,14 +1084,14 @@ namespace congress.MForms
         public override void UpdateBtn()
         {
             this.ErrCtrl = false;
-            object SearchForObject = base.UpdateBtn(this.dataclass.Fields);
+            object MyFields = base.UpdateBtn(this.dataclass.Fields);
             if (!this.ErrCtrl)
             {
                 // Copies every property of the returned object onto Fields by name. Each property
                 // must also exist on Fields with an assignable type, or the copy throws.
-                foreach (PropertyInfo info in SearchForObject.GetType().GetProperties())
+                foreach (PropertyInfo info in MyFields.GetType().GetProperties())
                 {
-                    this.dataclass.Fields.GetType().GetProperty(info.Name).SetValue(this.dataclass.Fields, info.GetValue(SearchForObject));
+                    this.dataclass.Fields.GetType().GetProperty(info.Name).SetValue(this.dataclass.Fields, info.GetValue(MyFields));
                 }
                 string str = "";
                 if (this.id.Equals("new"))
@@ -1111,7 +1111,7 @@ namespace congress.MForms
                     this.megaText_id.megaTextBox.Text = this.dataclass.Fields.id;
                     this.id = this.megaText_id.megaTextBox.Text;
                     this.megaText_id.megaTextBox.Enabled = false;
-                    Program.@global.InputBoxText = this.id;
+                    Program.global.InputBoxText = this.id;
                     base.Close();
                 }
                 else
