@@ -29,24 +29,24 @@ namespace congress.CallForms
 
             // Column styles are positional. Index 0 is RegistryDate, 8 is Summary and 9 is Cash,
             // twelve in all, matching columnstoCube and headers.
-            DataGridViewTextBoxColumn c0 = new DataGridViewTextBoxColumn();
-            c0.DefaultCellStyle.Format = "dd/MM/yyyy";
-            c0.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter;
-            typeOfColumn.Add(c0);
+            DataGridViewTextBoxColumn RegistryDate = new DataGridViewTextBoxColumn();
+            RegistryDate.DefaultCellStyle.Format = "dd/MM/yyyy";
+            RegistryDate.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter;
+            typeOfColumn.Add(RegistryDate);
             for (int i = 0; i < 7; i++)
             {
                 typeOfColumn.Add(new DataGridViewTextBoxColumn());
             }
-            DataGridViewTextBoxColumn c13 = new DataGridViewTextBoxColumn();
+            DataGridViewTextBoxColumn Summary = new DataGridViewTextBoxColumn();
             // Spaces act as literal group separators, e.g. 1234567.5 shows as 1 234 567.50.
-            c13.DefaultCellStyle.Format = "# ### ##0.00";
-            c13.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight;
-            c13.DefaultCellStyle.Font = new System.Drawing.Font(DefaultFont, System.Drawing.FontStyle.Bold);
-            typeOfColumn.Add(c13);
-            DataGridViewTextBoxColumn c14 = new DataGridViewTextBoxColumn();
+            Summary.DefaultCellStyle.Format = "# ### ##0.00";
+            Summary.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight;
+            Summary.DefaultCellStyle.Font = new System.Drawing.Font(DefaultFont, System.Drawing.FontStyle.Bold);
+            typeOfColumn.Add(Summary);
+            DataGridViewTextBoxColumn Cash = new DataGridViewTextBoxColumn();
             
-            c14.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter;
-            typeOfColumn.Add(c14);
+            Cash.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter;
+            typeOfColumn.Add(Cash);
             for (int i = 0; i < 2; i++)
             {
                 typeOfColumn.Add(new DataGridViewTextBoxColumn());

@@ -148,11 +148,11 @@ namespace congress.CallForms
                         DataGrid.SelectedRows[i].Cells["PAR"].Value = rc(ParFl.Fields.PAR);
                         DataGrid.SelectedRows[i].Cells["PIS"].Value = rc(ParFl.Fields.PIS);
                         DataGrid.SelectedRows[i].Cells["Paid"].Value = rc(ParFl.Fields.Paid);
-                        // Both sides are unboxed as decimal, so the Summary cell must already hold
+                        // The cell is unboxed as decimal, so the Summary cell must already hold
                         // a decimal. Any other type throws here, and the catch below reports it in
                         // a message box.
-                        if ((decimal)ParFl.Fields.Summary != (decimal)DataGrid.SelectedRows[i].Cells["Summary"].Value)
-                            DataGrid.SelectedRows[i].Cells["Summary"].Value = (decimal)ParFl.Fields.Summary;
+                        if (ParFl.Fields.Summary != (decimal)DataGrid.SelectedRows[i].Cells["Summary"].Value)
+                            DataGrid.SelectedRows[i].Cells["Summary"].Value = ParFl.Fields.Summary;
                         DataGrid.SelectedRows[i].Cells["ErgodotisName"].Value = ParFl.Fields.idSynFl.Ergodotis;
                         DataGrid.SelectedRows[i].Cells["NameSynKin"].Value = ParFl.Fields.idSynKin.Name;
                         DataGrid.SelectedRows[i].Cells["ConFlName"].Value = ParFl.Fields.idConFl.Name;
@@ -274,7 +274,7 @@ namespace congress.CallForms
                 // The new flag is taken from the text shown in the cell, not from the stored
                 // record. The cell text must stay in step with rc() for the toggle to go the right
                 // way.
-                string pis = (string)DataGrid.Rows[e.RowIndex].Cells[(e.ColumnIndex)].Value;
+                string pis = (string)DataGrid.Rows[e.RowIndex].Cells[e.ColumnIndex].Value;
                 if (pis.Equals("X"))
                     pl.Fields.PIS = 0;
                 else
@@ -299,7 +299,7 @@ namespace congress.CallForms
 
         public override void DataGrid_CellFormatting(object sender, DataGridViewCellFormattingEventArgs e)
         {            
-            if (DataGrid.Columns[(e.ColumnIndex)].Name == "Name")
+            if (DataGrid.Columns[e.ColumnIndex].Name == "Name")
             {
                 // OMI wins over the green rule. Green needs both a zero Summary and a marked Paid.
                 if (DataGrid.Rows[e.RowIndex].Cells["OMI"].Value.ToString().Equals("X"))

@@ -67,7 +67,6 @@ namespace congress.MForms
             else
             {
                 this.Text = "Εργασίες (Νέα εγγραφή !)";
-                var af = new AlphaFramework();
                 megaFind_IdConFl.megaTextBox.Text = defCon;
                 megaDate_RegistryDate.megaDateBox.Value = DateTime.Now;
 
@@ -91,7 +90,7 @@ namespace congress.MForms
                 // public property of the returned object must exist on Fields with the same name,
                 // or GetProperty gives null and SetValue throws.
                 foreach (PropertyInfo property in tmp.GetType().GetProperties())
-                    (dataclass.Fields.GetType().GetProperty(property.Name)).SetValue(dataclass.Fields, property.GetValue(tmp));
+                    dataclass.Fields.GetType().GetProperty(property.Name).SetValue(dataclass.Fields, property.GetValue(tmp));
 
                 string res = "";
                 if (id.Equals("new"))
@@ -148,16 +147,16 @@ namespace congress.MForms
 
         private void CallfrmPinFl(FilPin.TypeOfPin MyType, ComboBox MyCombo)
         {
-            string id = "";
+            string myId = "";
             try
             {
                 // SelectedValue is null when nothing is selected, so the ToString call throws and
-                // the catch leaves id empty.
-                id = MyCombo.SelectedValue.ToString();
+                // the catch leaves myId empty.
+                myId = MyCombo.SelectedValue.ToString();
             }
             catch
             {
-                id = "";
+                myId = "";
             }
             var f1 = new CallPinFrm(MyType);
             // The category list may change in the dialog. The combo is refilled afterwards and the
@@ -166,7 +165,7 @@ namespace congress.MForms
             var fillpin = new FilPin("%");
             MyCombo.DataSource = fillpin.ReadZoom(MyType);
             var af = new AlphaFramework();
-            af.setSI_Combos(MyCombo, id);
+            af.setSI_Combos(MyCombo, myId);
         }
 
         private void setFormsGlobals()
@@ -213,7 +212,7 @@ namespace congress.MForms
             }
         }
 
-        private void dataGridView2_CellContentDoubleClick(object sender, DataGridViewCellEventArgs e)
+        private void dataGridView2_CellDoubleClick(object sender, DataGridViewCellEventArgs e)
         {
             // A negative row index is the header row, which has no author to remove.
             if (e.RowIndex < 0) return;

@@ -307,7 +307,6 @@ namespace congress.MForms
                 // contact into the paying client field.
                 sw = true;
                 this.Text = "Συμμετοχές (Νέα εγγραφή !)";
-                AlphaFramework fram = new AlphaFramework();
 
                 megaText_OMI.megaTextBox.Text = "0";
                 megaText_YLI.megaTextBox.Text = "0";
@@ -435,8 +434,8 @@ namespace congress.MForms
                 {
                     new frmSynFl("new", SynFl.TypeOfSynFl.Pelatis).ShowDialog();
                 };
-                ToolStripDropDownButton xx = new ToolStripDropDownButton("Ρυθμίσεις");
-                xx.DropDownItems.AddRange(new ToolStripItem[]
+                ToolStripDropDownButton settings = new ToolStripDropDownButton("Ρυθμίσεις");
+                settings.DropDownItems.AddRange(new ToolStripItem[]
                 {
                     frmSynFl,
                     frmPelatisFl,
@@ -448,7 +447,7 @@ namespace congress.MForms
                 });
                 //end dropbutton
 
-                menu.Items.AddRange(new ToolStripItem[] { xx });
+                menu.Items.AddRange(new ToolStripItem[] { settings });
             }
             //# Tab Menu IDEN-PEDIA (OLA TA SHORT CUTS) #
             ToolStripMenuItem frmF1 = new ToolStripMenuItem("F1");

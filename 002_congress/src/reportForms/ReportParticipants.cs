@@ -52,7 +52,7 @@ namespace congress.reportForms
             ConFl Fl = new ConFl();
             Fl.Read(id);
             this.Text = Fl.Fields.Name;
-            DataTable dtblData = new DataTable();
+            DataTable dtblData;
             // The "%" argument and the empty ReadZoom filter are passed as they stand; the rows
             // are limited by the event id set on the next line.
             BOCongress.ParFl epilogi = new BOCongress.ParFl("%");

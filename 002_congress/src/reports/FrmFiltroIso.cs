@@ -21,8 +21,7 @@ namespace congress.reports
         //________________________________________________
         public override void LoadOrderData()
         {
-            List<OrderRec> myRecord = null;
-            myRecord = new List<OrderRec>();
+            List<OrderRec> myRecord = new List<OrderRec>();
             OrderRec myOrder;
 
             myOrder = new OrderRec();

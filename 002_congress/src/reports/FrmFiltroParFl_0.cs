@@ -139,17 +139,17 @@ namespace congress.reports
             }
 
 
-            string a2 = "";
+            string eidiNames = "";
             for (int i = 0; i < le.Count; i++)
             {
                 // Each Read replaces the current record in f. After the loop, f holds the last
                 // specialty read, or still "xr001" if le is empty.
                 f.Read(le[i]);
-                a2 += f.Fields.Name + " ";
+                eidiNames += f.Fields.Name + " ";
             }
-            string a22 = "";
+            string areaNames = "";
             for (int i = 0; i < lc.Count; i++)
-                a22 += lc[i] + " ";
+                areaNames += lc[i] + " ";
 
             // Each fragment is appended with a comma, and the comma is then stripped together with
             // the "all" caption. A chosen value stays in the caption, while an "all" choice drops
@@ -163,7 +163,7 @@ namespace congress.reports
                                               (megaCombo_Map.megaComboBox.Text + ",").Replace("Όλες,", "") +
                                               (megaCombo_Map1.megaComboBox.Text + ",").Replace("Όλες,", "") +
                                               (megaText_Map2.megaTextBox.Text + ",").Replace(",", "") +
-                                              "\n" + (a2 + ",").Replace(",", "") + "\n" + (a22 + ",").Replace(",", "") + "\n" + texta;
+                                              "\n" + (eidiNames + ",").Replace(",", "") + "\n" + (areaNames + ",").Replace(",", "") + "\n" + texta;
 
             // The caption is cut at 200 characters and the source line is appended again, since
             // the cut may have removed it. For example, 250 characters become the first 200, then
@@ -182,7 +182,7 @@ namespace congress.reports
         /// participations, and cities only to contacts, so the filters not used by the chosen
         /// source are disabled.
         /// </summary>
-        private void cc(object sender, EventArgs e)
+        private void radioButton_Click(object sender, EventArgs e)
         {
             if (radioButton_FromParFl.Checked)
             {

@@ -193,7 +193,7 @@ namespace congress.reports
             this.radioButton_FromSynFl.TabIndex = 1;
             this.radioButton_FromSynFl.Text = "Στοιχεία απο τις επαφές !";
             this.radioButton_FromSynFl.UseVisualStyleBackColor = true;
-            this.radioButton_FromSynFl.Click += new System.EventHandler(this.cc);
+            this.radioButton_FromSynFl.Click += new System.EventHandler(this.radioButton_Click);
             // 
             // radioButton_FromParFl
             // 
@@ -206,7 +206,7 @@ namespace congress.reports
             this.radioButton_FromParFl.TabStop = true;
             this.radioButton_FromParFl.Text = "Στοιχεία απο τις συμμετοχές !";
             this.radioButton_FromParFl.UseVisualStyleBackColor = true;
-            this.radioButton_FromParFl.Click += new System.EventHandler(this.cc);
+            this.radioButton_FromParFl.Click += new System.EventHandler(this.radioButton_Click);
             // 
             // megaCombo_Map
             // 
