@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Starts SQL Server's stand-in: Debian's MariaDB (installed by the README's command, not here), with its
 # own data folder (.db in the checkout), on 127.0.0.1:3307 only. On the first start it creates the
-# database "congress", its user and loads 001_BOCongress/src/schema.sql. Does nothing when the server
+# database "congress", its user and loads BOCongress/src/schema.sql. Does nothing when the server
 # is already up.
 set -e
 here=$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)
@@ -26,5 +26,5 @@ if [ $new = 1 ]; then
   mariadb --socket="$sock" -uroot -e "CREATE DATABASE congress CHARACTER SET utf8mb4;
     CREATE USER congress@'127.0.0.1' IDENTIFIED BY 'congress';
     GRANT ALL ON congress.* TO congress@'127.0.0.1';"
-  mariadb --socket="$sock" -uroot --default-character-set=utf8mb4 congress < "$here/001_BOCongress/src/schema.sql"
+  mariadb --socket="$sock" -uroot --default-character-set=utf8mb4 congress < "$here/BOCongress/src/schema.sql"
 fi
